@@ -1,0 +1,397 @@
+#region NameSpaces
+using Interop.NET_IDE;
+using System;
+using System.Text;
+using System.Windows.Forms;
+#endregion
+
+namespace Subtitle.Sync
+{
+    public partial class FormSync : Form
+    {
+        private XML_Helper xmlHelper;
+
+        #region Constructors
+        public FormSync()
+        {
+            try
+            {
+                InitializeComponent();
+                Reload();
+            }
+            catch (Exception ex)
+            {
+                WriteLog("Fail->" + ex.Message.ToString());
+            }
+        }
+        #endregion
+
+
+        #region Reload
+        /// <summary>
+        /// The date, default shift and file label are set before reading the settings, so if
+        /// readXML throws, the form keeps these values. Clearing lbl_file also empties the list.
+        /// </summary>
+        private void Reload()
+        {
+            try
+            {
+                tool_date.Text = DateTime.Now.ToLongDateString();
+                num_sync_value.Value = 5;
+                lbl_file.Text = string.Empty;
+
+                xmlHelper = new XML_Helper();
+                xmlHelper.readXML();
+
+                chk_backup_file.Checked = xmlHelper.backupFile;
+                chk_increase.Checked = xmlHelper.increaseDec;
+                num_sync_value.Value = xmlHelper.syncVal;
+
+                fillListView();
+            }
+            catch (Exception ex)
+            {
+                WriteLog("Fail to Reload->" + ex.Message.ToString());
+            }
+        }
+        #endregion
+
+        #region fillListView
+        private void fillListView()
+        {
+            listView1.Items.Clear();
+            Int64 line_counter = 0;
+            try
+            {
+                // An empty or missing path leaves the list empty without raising an error.
+                if (lbl_file.Text.ToString().Trim() == "" || !System.IO.File.Exists(lbl_file.Text.ToString().Trim()))
+                { return; }
+
+                // The reader is not closed if ReadLine throws, which leaves the file open until
+                // garbage collection.
+                System.IO.StreamReader sr = new System.IO.StreamReader(lbl_file.Text.ToString().Trim());
+                string str = "";
+
+                while (!sr.EndOfStream)
+                {
+                    line_counter++;
+                    str = sr.ReadLine();
+                    listView1.Items.Add(new ListViewItem(new string[] { 
+                line_counter.ToString(), str }));
+                }
+                sr.Close();
+                sr.Dispose();
+
+            }
+            catch (Exception ex)
+            {
+
+                // This error propagates to the caller's handler, which logs it; from the
+                // constructor, that log line is the only trace.
+                throw new Exception("Fail to fill ListView->" + ex.Message.ToString());
+            }
+        }
+        #endregion
+
+        #region fillListBox
+        private void fillListBox()
+        {
+        }
+        #endregion
+
+        #region button_click
+        /// <summary>
+        /// Every toolbar and log button routes here by its display text. Renaming a button's Text
+        /// changes which branch runs, and two buttons sharing a text would both take the first
+        /// branch. The log is cleared first, so each action starts a fresh log.
+        /// </summary>
+        private void button_click(string sender)
+        {
+            txt_log.Text = string.Empty;
+            // if open File is clicked
+            // we open dialog open file
+            // then fill the list with the content of selected file
+            try
+            {
+                if (sender == btn_open_file.Text.ToString().Trim())
+                {
+                    // The default folder from the settings is used only until the dialog has set
+                    // its own directory.
+                    if (openFileDialog1.InitialDirectory == null || openFileDialog1.InitialDirectory == string.Empty)
+                    { openFileDialog1.InitialDirectory = xmlHelper.defaultFolder; }
+
+                    if (openFileDialog1.ShowDialog() == DialogResult.OK)
+                    {
+                        DateTime dt1, dt2;
+                        dt1 = DateTime.Now;
+                        lbl_file.Text = openFileDialog1.FileName;
+                        WriteLog("Starting reading file : " + lbl_file.Text.ToString().Trim());
+
+                        fillListView();
+                        // The end bound is limited to the file's line count. Zero means "to the
+                        // last line", so an end value kept from a previous file stays unless it
+                        // was 0.
+                        num_line_end.Maximum = listView1.Items.Count;
+                        num_line_end.Minimum = 0;
+                        num_line_end.Value = num_line_end.Value == 0
+                                                ? listView1.Items.Count
+                                                : num_line_end.Value;
+                        num_line_start.Minimum = 0;
+                        num_line_start.Maximum = listView1.Items.Count;
+
+                        dt2 = DateTime.Now;
+                        WriteLog(listView1.Items.Count.ToString("###,##0") + " Lines readed");
+                        // Convert.ToInt16 throws if the elapsed time passes 32767 seconds.
+                        WriteLog("Reading File Complete IN : " + TIMER_CLASS.IntegerIntoTimeSerialFullFormat(Convert.ToInt16((dt2 - dt1).TotalSeconds)));
+                    }
+                }
+                else if (sender == btn_sync_now.Text.ToString().Trim())
+                {
+                    string fileName = lbl_file.Text.ToString().Trim();
+                    if (fileName == string.Empty)
+                    { WriteLog("Please choose file to be Syncronize..."); return; }
+                    // Zero is rejected here. The sign of the shift comes from chk_increase, not
+                    // from this value.
+                    if (num_sync_value.Value == 0)
+                    { WriteLog("Sync Value can't be 0"); return; }
+
+                    if (!System.IO.File.Exists(fileName))
+                    { WriteLog("File : " + fileName + " Not exist..."); return; }
+
+                    syncNow(fileName);
+                }
+                else if (sender == btn_about.Text.ToString().Trim())
+                {
+                    AboutBox1 about = new AboutBox1();
+                    about.ShowDialog();
+                }
+                else if (sender == btn_reload.Text.ToString().Trim()) {
+                    Reload();
+                }
+                else if (sender == btn_clear_log.Text.ToString().Trim()) {
+                    txt_log.Text = string.Empty;
+                }
+
+            }
+            catch (Exception ex)
+            {
+                WriteLog(ex.Message.ToString());
+            }
+        }
+        #endregion
+
+        #region btn_open_file_Click
+        private void btn_open_file_Click(object sender, EventArgs e)
+        {
+            button_click(btn_open_file.Text.ToString().Trim());
+        }
+        #endregion
+
+        #region btn_sync_now
+        private void btn_sync_now_Click(object sender, EventArgs e)
+        {
+            button_click(btn_sync_now.Text.ToString().Trim());
+        }
+        #endregion
+
+        #region btn_about
+        private void btn_about_Click(object sender, EventArgs e)
+        {
+            button_click(btn_about.Text.ToString().Trim());
+        }
+        #endregion
+
+        #region btn_clear_log_Click
+        private void btn_clear_log_Click(object sender, EventArgs e)
+        {
+            button_click(btn_clear_log.Text.ToString().Trim());
+        }
+        #endregion
+
+        #region btn_reload_Click
+        private void btn_reload_Click(object sender, EventArgs e)
+        {
+            button_click(btn_reload.Text.ToString().Trim());
+        }
+        #endregion
+
+        #region listBox1_SelectedIndexChanged
+        private void listBox1_SelectedIndexChanged(object sender, EventArgs e)
+        {
+
+        }
+        #endregion
+
+        #region listView1_SelectedIndexChanged
+        private void listView1_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            if (listView1.SelectedItems.Count < 1) { return; }
+
+        }
+        #endregion
+
+        #region syncNow
+        private void syncNow(string fileName)
+        {
+            DateTime dt1, dt2;
+
+            System.IO.StreamReader sr;
+            string line = string.Empty;
+            string newLine, endLine, str;
+            string[] ss;
+            long line_counter = 0;
+            long line_changed = 0;
+            long SyncVal = Convert.ToInt64(num_sync_value.Value);
+            long H, M, S, st1, st2, st3, st4, st5, st6, st7;
+            // Both bounds come from the NumericUpDown controls, and after a file opens their
+            // ranges are 0 to the number of lines read.
+            long.TryParse(num_line_start.Value.ToString(), out st7);
+            long.TryParse(num_line_end.Value.ToString(), out st6);
+            StringBuilder sb = new StringBuilder();
+            dt1 = DateTime.Now;
+            try
+            {
+                //step one-rename original file as backup into filename + yyyy-MM-dd_hh_mm_ss + .ext
+                string file_pathname = fileName;
+                string file_name = System.IO.Path.GetFileNameWithoutExtension(file_pathname);
+                string file_extension = System.IO.Path.GetExtension(file_pathname);
+                string file_directory = System.IO.Path.GetDirectoryName(file_pathname);
+                // The original file is moved aside under its name plus a local timestamp (12-hour
+                // "hh", no AM/PM), e.g. "movie.srt" at 14:05:09 becomes
+                // "movie2024-01-02_02_05_09.srt". The shifted text is then written under the
+                // original name. This move always happens, whatever chk_backup_file says.
+                string file_new = file_directory + @"\" + file_name + Convert.ToDateTime(DateTime.Now).ToString("yyyy-MM-dd_hh_mm_ss") + file_extension;
+                System.IO.File.Move(file_pathname, file_new);
+                WriteLog("Success Backup File: " + file_pathname + " -> " + file_new);
+
+                // Reading from the moved copy rather than the original name is what allows the
+                // original path to be rewritten below.
+                sr = new System.IO.StreamReader(file_new);
+                WriteLog("Starting Synchronization");
+                while (!sr.EndOfStream)
+                {
+                    line_counter++;
+                    line = sr.ReadLine().ToString().Trim();
+                    newLine = string.Empty;
+                    endLine = string.Empty;
+                    // st7 and st6 are 1-based file line numbers from num_line_start and
+                    // num_line_end, both inclusive. Lines outside that range are copied unchanged
+                    // but still trimmed.
+                    if (line_counter >= st7 && line_counter <= st6)
+                    {
+                        if (line.Contains("-->"))
+                        {
+                            H = 0;
+                            M = 0;
+                            S = 0;
+                            str = string.Empty;
+                            st1 = 0;
+                            st2 = 0;
+                            // "-->" and "," both become ":" so a line like "00:01:02,500 -->
+                            // 00:01:05,250" splits into eight parts. Part 3 and part 7 keep their
+                            // milliseconds, plus any surrounding spaces, which the final Trim
+                            // drops. A timing line with fewer parts throws IndexOutOfRange, and
+                            // the whole sync is then reported as failed.
+                            line = line.Replace("-->", ":");
+                            line = line.Replace(",", ":");
+                            // This counts every in-range line holding "-->", even one that later
+                            // fails to parse.
+                            line_changed++;
+                            ss = line.Split(':');
+                            long.TryParse(ss[0], out H);
+                            long.TryParse(ss[1], out M);
+                            long.TryParse(ss[2], out S);
+                            str = ss[3];
+                            // Only whole seconds shift; milliseconds are carried over untouched.
+                            // For example, 00:01:02 becomes 62 seconds, and with +5 gives 67,
+                            // written as 00:01:07.
+                            st1 = H * 3600 + M * 60 + S;
+                            if (chk_increase.Checked == true)
+                            {
+                                st1 = st1 + SyncVal;
+                            }
+                            else
+                            {
+                                // A decrease can push the value below zero. The modulo arithmetic
+                                // then yields negative parts, and the two-digit Substring produces
+                                // malformed fields such as "-3".
+                                st1 = st1 - SyncVal;
+                            }
+                            long.TryParse(ss[4], out H);
+                            long.TryParse(ss[5], out M);
+                            long.TryParse(ss[6], out S);
+                            st2 = H * 3600 + M * 60 + S;
+                            if (chk_increase.Checked == true)
+                            {
+                                st2 = st2 + SyncVal;
+                            }
+                            else
+                            {
+                                st2 = st2 - SyncVal;
+                            }
+
+                            // Hours wrap at 24, so a time of 24:00:00 or later comes back as 00.
+                            st3 = (st1 / 3600) % 24;
+                            st4 = (st1 / 60) % 60;
+                            st5 = st1 % 60;
+
+                            // The "00" prefix with the last-two-characters Substring zero-pads to
+                            // two digits, e.g. 7 becomes "07". A value with three or more digits
+                            // is cut to its last two.
+                            newLine = ("00" + st3.ToString().Trim()).Substring(("00" + st3.ToString().Trim()).Length - 2, 2)
+                                      + ":"
+                                      + ("00" + st4.ToString().Trim()).Substring(("00" + st4.ToString().Trim()).Length - 2, 2)
+                                      + ":"
+                                      + ("00" + st5.ToString().Trim()).Substring(("00" + st5.ToString().Trim()).Length - 2, 2)
+                                      + "," + str;
+
+                            str = ss[7];
+                            st3 = (st2 / 3600) % 24;
+                            st4 = (st2 / 60) % 60;
+                            st5 = st2 % 60;
+
+                            endLine = ("00" + st3.ToString().Trim()).Substring(("00" + st3.ToString().Trim()).Length - 2, 2)
+                                      + ":"
+                                      + ("00" + st4.ToString().Trim()).Substring(("00" + st4.ToString().Trim()).Length - 2, 2)
+                                      + ":"
+                                      + ("00" + st5.ToString().Trim()).Substring(("00" + st5.ToString().Trim()).Length - 2, 2)
+                                      + "," + str;
+                            line = newLine.ToString().Trim() + " --> " + endLine.ToString().Trim();
+                        }
+                    }
+                    sb.AppendLine(line);
+                }
+                // The original name no longer exists after the move, so AppendAllText creates it
+                // fresh. If a file with that name reappeared in between, the text would be
+                // appended to it.
+                System.IO.File.AppendAllText(fileName, sb.ToString());
+                dt2 = DateTime.Now;
+
+                WriteLog("Changes Count: " + line_changed.ToString() + "/" + line_counter.ToString());
+                WriteLog("Synchronization Complete IN : " + TIMER_CLASS.IntegerIntoTimeSerialFullFormat(Convert.ToInt16((dt2 - dt1).TotalSeconds)));
+                WriteLog("Done 100%-------------------------------------------------------");
+                fillListView();
+            }
+            catch (Exception ex)
+            {
+                throw new Exception("Fail to Sync.NOW,Line: " + line_counter.ToString() + ",Value: " + line + "->" + ex.Message.ToString());
+
+            }
+        }
+        #endregion
+
+        #region WriteLog
+        private void WriteLog(string messejNya)
+        {
+            // The whole log text is rebuilt on every call, so the cost grows with log length.
+            this.txt_log.Text = txt_log.Text + "[" + DateTime.Now.ToShortDateString() + " " + DateTime.Now.ToLongTimeString() + "] " + messejNya + Environment.NewLine;
+        }
+        #endregion
+
+        private void button1_Click(object sender, EventArgs e)
+        {
+            MessageBox.Show(Convert.ToDateTime(DateTime.Now).ToString("yyyy-MM-dd_hh_mm_ss"));
+        }
+
+    }
+}
