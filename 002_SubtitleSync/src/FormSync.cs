@@ -128,14 +128,11 @@ namespace Subtitle.Sync
                         WriteLog("Starting reading file : " + lbl_file.Text.ToString().Trim());
 
                         fillListView();
-                        // The end bound is limited to the file's line count. Zero means "to the
-                        // last line", so an end value kept from a previous file stays unless it
-                        // was 0.
+                        // The end bound is limited to the file's line count and set to the last
+                        // line of the file just opened.
                         num_line_end.Maximum = listView1.Items.Count;
                         num_line_end.Minimum = 0;
-                        num_line_end.Value = num_line_end.Value == 0
-                                                ? listView1.Items.Count
-                                                : num_line_end.Value;
+                        num_line_end.Value = listView1.Items.Count;
                         num_line_start.Minimum = 0;
                         num_line_start.Maximum = listView1.Items.Count;
 
@@ -235,7 +232,7 @@ namespace Subtitle.Sync
         {
             DateTime dt1, dt2;
 
-            System.IO.StreamReader sr;
+            System.IO.StreamReader sr = null;
             string line = string.Empty;
             string newLine, endLine, str;
             string[] ss;
@@ -259,7 +256,8 @@ namespace Subtitle.Sync
                 // The original file is moved aside under its name plus a local timestamp (12-hour
                 // "hh", no AM/PM), e.g. "movie.srt" at 14:05:09 becomes
                 // "movie2024-01-02_02_05_09.srt". The shifted text is then written under the
-                // original name. This move always happens, whatever chk_backup_file says.
+                // original name. When chk_backup_file is unticked, the moved copy is deleted
+                // once the shifted text is written.
                 string file_new = file_directory + @"\" + file_name + Convert.ToDateTime(DateTime.Now).ToString("yyyy-MM-dd_hh_mm_ss") + file_extension;
                 System.IO.File.Move(file_pathname, file_new);
                 WriteLog("Success Backup File: " + file_pathname + " -> " + file_new);
@@ -312,10 +310,8 @@ namespace Subtitle.Sync
                             }
                             else
                             {
-                                // A decrease can push the value below zero. The modulo arithmetic
-                                // then yields negative parts, and the two-digit Substring produces
-                                // malformed fields such as "-3".
-                                st1 = st1 - SyncVal;
+                                // A decrease that would go below zero stops at 00:00:00.
+                                st1 = Math.Max(0, st1 - SyncVal);
                             }
                             long.TryParse(ss[4], out H);
                             long.TryParse(ss[5], out M);
@@ -327,7 +323,7 @@ namespace Subtitle.Sync
                             }
                             else
                             {
-                                st2 = st2 - SyncVal;
+                                st2 = Math.Max(0, st2 - SyncVal);
                             }
 
                             // Hours wrap at 24, so a time of 24:00:00 or later comes back as 00.
@@ -361,10 +357,12 @@ namespace Subtitle.Sync
                     }
                     sb.AppendLine(line);
                 }
+                sr.Close();
                 // The original name no longer exists after the move, so AppendAllText creates it
                 // fresh. If a file with that name reappeared in between, the text would be
                 // appended to it.
                 System.IO.File.AppendAllText(fileName, sb.ToString());
+                if (!chk_backup_file.Checked) { System.IO.File.Delete(file_new); }
                 dt2 = DateTime.Now;
 
                 WriteLog("Changes Count: " + line_changed.ToString() + "/" + line_counter.ToString());
@@ -374,6 +372,7 @@ namespace Subtitle.Sync
             }
             catch (Exception ex)
             {
+                if (sr != null) { sr.Close(); }
                 throw new Exception("Fail to Sync.NOW,Line: " + line_counter.ToString() + ",Value: " + line + "->" + ex.Message.ToString());
 
             }

@@ -145,6 +145,9 @@ public class FormSyncTests
         using (FormSync form = new FormSync())
         {
             string file = NewSubtitleFile();
+            string shorter = Path.Combine(Path.GetDirectoryName(file), "short.srt");
+            File.WriteAllText(shorter, "1\n00:00:01,000 --> 00:00:02,000\n");
+            OpenFile(form, shorter);
             OpenFile(form, file);
 
             Assert.Equal(file, Get<ToolStripLabel>(form, "lbl_file").Text);
@@ -183,12 +186,13 @@ public class FormSyncTests
             string file = NewSubtitleFile();
             OpenFile(form, file);
             Get<CheckBox>(form, "chk_increase").Checked = false;
+            Get<NumericUpDown>(form, "num_sync_value").Value = 63;
 
             Click(form, "btn_sync_now");
 
             string[] shifted = File.ReadAllLines(file);
-            Assert.Equal("00:00:57,500 --> 00:01:00,250", shifted[1]);
-            Assert.Equal("00:01:55,000 --> 00:01:58,100", shifted[5]);
+            Assert.Equal("00:00:00,500 --> 00:00:02,250", shifted[1]);
+            Assert.Equal("00:00:57,000 --> 00:01:00,100", shifted[5]);
         }
     }
 
