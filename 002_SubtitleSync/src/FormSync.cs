@@ -21,7 +21,7 @@ namespace Subtitle.Sync
             }
             catch (Exception ex)
             {
-                WriteLog("Fail->" + ex.Message.ToString());
+                WriteLog("Fail->" + ex.Message);
             }
         }
         #endregion
@@ -51,7 +51,7 @@ namespace Subtitle.Sync
             }
             catch (Exception ex)
             {
-                WriteLog("Fail to Reload->" + ex.Message.ToString());
+                WriteLog("Fail to Reload->" + ex.Message);
             }
         }
         #endregion
@@ -64,12 +64,12 @@ namespace Subtitle.Sync
             try
             {
                 // An empty or missing path leaves the list empty without raising an error.
-                if (lbl_file.Text.ToString().Trim() == "" || !System.IO.File.Exists(lbl_file.Text.ToString().Trim()))
+                if (lbl_file.Text.Trim() == "" || !System.IO.File.Exists(lbl_file.Text.Trim()))
                 { return; }
 
                 // The reader is not closed if ReadLine throws, which leaves the file open until
                 // garbage collection.
-                System.IO.StreamReader sr = new System.IO.StreamReader(lbl_file.Text.ToString().Trim());
+                System.IO.StreamReader sr = new System.IO.StreamReader(lbl_file.Text.Trim());
                 string str = "";
 
                 while (!sr.EndOfStream)
@@ -88,7 +88,7 @@ namespace Subtitle.Sync
 
                 // This error propagates to the caller's handler, which logs it; from the
                 // constructor, that log line is the only trace.
-                throw new Exception("Fail to fill ListView->" + ex.Message.ToString());
+                throw new Exception("Fail to fill ListView->" + ex.Message);
             }
         }
         #endregion
@@ -113,7 +113,7 @@ namespace Subtitle.Sync
             // then fill the list with the content of selected file
             try
             {
-                if (sender == btn_open_file.Text.ToString().Trim())
+                if (sender == btn_open_file.Text.Trim())
                 {
                     // The default folder from the settings is used only until the dialog has set
                     // its own directory.
@@ -125,7 +125,7 @@ namespace Subtitle.Sync
                         DateTime dt1, dt2;
                         dt1 = DateTime.Now;
                         lbl_file.Text = openFileDialog1.FileName;
-                        WriteLog("Starting reading file : " + lbl_file.Text.ToString().Trim());
+                        WriteLog("Starting reading file : " + lbl_file.Text.Trim());
 
                         fillListView();
                         // The end bound is limited to the file's line count and set to the last
@@ -142,9 +142,9 @@ namespace Subtitle.Sync
                         WriteLog("Reading File Complete IN : " + TIMER_CLASS.IntegerIntoTimeSerialFullFormat(Convert.ToInt16((dt2 - dt1).TotalSeconds)));
                     }
                 }
-                else if (sender == btn_sync_now.Text.ToString().Trim())
+                else if (sender == btn_sync_now.Text.Trim())
                 {
-                    string fileName = lbl_file.Text.ToString().Trim();
+                    string fileName = lbl_file.Text.Trim();
                     if (fileName == string.Empty)
                     { WriteLog("Please choose file to be Syncronize..."); return; }
                     // Zero is rejected here. The sign of the shift comes from chk_increase, not
@@ -157,22 +157,22 @@ namespace Subtitle.Sync
 
                     syncNow(fileName);
                 }
-                else if (sender == btn_about.Text.ToString().Trim())
+                else if (sender == btn_about.Text.Trim())
                 {
                     AboutBox1 about = new AboutBox1();
                     about.ShowDialog();
                 }
-                else if (sender == btn_reload.Text.ToString().Trim()) {
+                else if (sender == btn_reload.Text.Trim()) {
                     Reload();
                 }
-                else if (sender == btn_clear_log.Text.ToString().Trim()) {
+                else if (sender == btn_clear_log.Text.Trim()) {
                     txt_log.Text = string.Empty;
                 }
 
             }
             catch (Exception ex)
             {
-                WriteLog(ex.Message.ToString());
+                WriteLog(ex.Message);
             }
         }
         #endregion
@@ -180,35 +180,35 @@ namespace Subtitle.Sync
         #region btn_open_file_Click
         private void btn_open_file_Click(object sender, EventArgs e)
         {
-            button_click(btn_open_file.Text.ToString().Trim());
+            button_click(btn_open_file.Text.Trim());
         }
         #endregion
 
         #region btn_sync_now
         private void btn_sync_now_Click(object sender, EventArgs e)
         {
-            button_click(btn_sync_now.Text.ToString().Trim());
+            button_click(btn_sync_now.Text.Trim());
         }
         #endregion
 
         #region btn_about
         private void btn_about_Click(object sender, EventArgs e)
         {
-            button_click(btn_about.Text.ToString().Trim());
+            button_click(btn_about.Text.Trim());
         }
         #endregion
 
         #region btn_clear_log_Click
         private void btn_clear_log_Click(object sender, EventArgs e)
         {
-            button_click(btn_clear_log.Text.ToString().Trim());
+            button_click(btn_clear_log.Text.Trim());
         }
         #endregion
 
         #region btn_reload_Click
         private void btn_reload_Click(object sender, EventArgs e)
         {
-            button_click(btn_reload.Text.ToString().Trim());
+            button_click(btn_reload.Text.Trim());
         }
         #endregion
 
@@ -258,7 +258,7 @@ namespace Subtitle.Sync
                 // "movie2024-01-02_02_05_09.srt". The shifted text is then written under the
                 // original name. When chk_backup_file is unticked, the moved copy is deleted
                 // once the shifted text is written.
-                string file_new = file_directory + @"\" + file_name + Convert.ToDateTime(DateTime.Now).ToString("yyyy-MM-dd_hh_mm_ss") + file_extension;
+                string file_new = file_directory + @"\" + file_name + DateTime.Now.ToString("yyyy-MM-dd_hh_mm_ss") + file_extension;
                 System.IO.File.Move(file_pathname, file_new);
                 WriteLog("Success Backup File: " + file_pathname + " -> " + file_new);
 
@@ -269,7 +269,7 @@ namespace Subtitle.Sync
                 while (!sr.EndOfStream)
                 {
                     line_counter++;
-                    line = sr.ReadLine().ToString().Trim();
+                    line = sr.ReadLine().Trim();
                     newLine = string.Empty;
                     endLine = string.Empty;
                     // st7 and st6 are 1-based file line numbers from num_line_start and
@@ -352,7 +352,7 @@ namespace Subtitle.Sync
                                       + ":"
                                       + ("00" + st5.ToString().Trim()).Substring(("00" + st5.ToString().Trim()).Length - 2, 2)
                                       + "," + str;
-                            line = newLine.ToString().Trim() + " --> " + endLine.ToString().Trim();
+                            line = newLine.Trim() + " --> " + endLine.Trim();
                         }
                     }
                     sb.AppendLine(line);
@@ -373,7 +373,7 @@ namespace Subtitle.Sync
             catch (Exception ex)
             {
                 if (sr != null) { sr.Close(); }
-                throw new Exception("Fail to Sync.NOW,Line: " + line_counter.ToString() + ",Value: " + line + "->" + ex.Message.ToString());
+                throw new Exception("Fail to Sync.NOW,Line: " + line_counter.ToString() + ",Value: " + line + "->" + ex.Message);
 
             }
         }
@@ -389,7 +389,7 @@ namespace Subtitle.Sync
 
         private void button1_Click(object sender, EventArgs e)
         {
-            MessageBox.Show(Convert.ToDateTime(DateTime.Now).ToString("yyyy-MM-dd_hh_mm_ss"));
+            MessageBox.Show(DateTime.Now.ToString("yyyy-MM-dd_hh_mm_ss"));
         }
 
     }

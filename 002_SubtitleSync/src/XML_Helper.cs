@@ -75,7 +75,7 @@ namespace Subtitle.Sync
                 {
                     // Any parse failure surfaces as a new Exception carrying only the inner
                     // message.
-                    throw new Exception("Fail readXML->"+exc.Message.ToString());
+                    throw new Exception("Fail readXML->"+exc.Message);
                 }
                 finally
                 {
