@@ -234,16 +234,16 @@ namespace Subtitle.Sync
 
             System.IO.StreamReader sr = null;
             string line = string.Empty;
-            string newLine, endLine, str;
-            string[] ss;
+            string newLine, endLine, milliseconds;
+            string[] parts;
             long line_counter = 0;
             long line_changed = 0;
             long SyncVal = Convert.ToInt64(num_sync_value.Value);
-            long H, M, S, st1, st2, st3, st4, st5, st6, st7;
+            long H, M, S, startSeconds, endSeconds, hours, minutes, seconds, lineEnd, lineStart;
             // Both bounds come from the NumericUpDown controls, and after a file opens their
             // ranges are 0 to the number of lines read.
-            long.TryParse(num_line_start.Value.ToString(), out st7);
-            long.TryParse(num_line_end.Value.ToString(), out st6);
+            long.TryParse(num_line_start.Value.ToString(), out lineStart);
+            long.TryParse(num_line_end.Value.ToString(), out lineEnd);
             StringBuilder sb = new StringBuilder();
             dt1 = DateTime.Now;
             try
@@ -272,19 +272,19 @@ namespace Subtitle.Sync
                     line = sr.ReadLine().Trim();
                     newLine = string.Empty;
                     endLine = string.Empty;
-                    // st7 and st6 are 1-based file line numbers from num_line_start and
+                    // lineStart and lineEnd are 1-based file line numbers from num_line_start and
                     // num_line_end, both inclusive. Lines outside that range are copied unchanged
                     // but still trimmed.
-                    if (line_counter >= st7 && line_counter <= st6)
+                    if (line_counter >= lineStart && line_counter <= lineEnd)
                     {
                         if (line.Contains("-->"))
                         {
                             H = 0;
                             M = 0;
                             S = 0;
-                            str = string.Empty;
-                            st1 = 0;
-                            st2 = 0;
+                            milliseconds = string.Empty;
+                            startSeconds = 0;
+                            endSeconds = 0;
                             // "-->" and "," both become ":" so a line like "00:01:02,500 -->
                             // 00:01:05,250" splits into eight parts. Part 3 and part 7 keep their
                             // milliseconds, plus any surrounding spaces, which the final Trim
@@ -295,63 +295,63 @@ namespace Subtitle.Sync
                             // This counts every in-range line holding "-->", even one that later
                             // fails to parse.
                             line_changed++;
-                            ss = line.Split(':');
-                            long.TryParse(ss[0], out H);
-                            long.TryParse(ss[1], out M);
-                            long.TryParse(ss[2], out S);
-                            str = ss[3];
+                            parts = line.Split(':');
+                            long.TryParse(parts[0], out H);
+                            long.TryParse(parts[1], out M);
+                            long.TryParse(parts[2], out S);
+                            milliseconds = parts[3];
                             // Only whole seconds shift; milliseconds are carried over untouched.
                             // For example, 00:01:02 becomes 62 seconds, and with +5 gives 67,
                             // written as 00:01:07.
-                            st1 = H * 3600 + M * 60 + S;
+                            startSeconds = H * 3600 + M * 60 + S;
                             if (chk_increase.Checked == true)
                             {
-                                st1 = st1 + SyncVal;
+                                startSeconds = startSeconds + SyncVal;
                             }
                             else
                             {
                                 // A decrease that would go below zero stops at 00:00:00.
-                                st1 = Math.Max(0, st1 - SyncVal);
+                                startSeconds = Math.Max(0, startSeconds - SyncVal);
                             }
-                            long.TryParse(ss[4], out H);
-                            long.TryParse(ss[5], out M);
-                            long.TryParse(ss[6], out S);
-                            st2 = H * 3600 + M * 60 + S;
+                            long.TryParse(parts[4], out H);
+                            long.TryParse(parts[5], out M);
+                            long.TryParse(parts[6], out S);
+                            endSeconds = H * 3600 + M * 60 + S;
                             if (chk_increase.Checked == true)
                             {
-                                st2 = st2 + SyncVal;
+                                endSeconds = endSeconds + SyncVal;
                             }
                             else
                             {
-                                st2 = Math.Max(0, st2 - SyncVal);
+                                endSeconds = Math.Max(0, endSeconds - SyncVal);
                             }
 
                             // Hours wrap at 24, so a time of 24:00:00 or later comes back as 00.
-                            st3 = (st1 / 3600) % 24;
-                            st4 = (st1 / 60) % 60;
-                            st5 = st1 % 60;
+                            hours = (startSeconds / 3600) % 24;
+                            minutes = (startSeconds / 60) % 60;
+                            seconds = startSeconds % 60;
 
                             // The "00" prefix with the last-two-characters Substring zero-pads to
                             // two digits, e.g. 7 becomes "07". A value with three or more digits
                             // is cut to its last two.
-                            newLine = ("00" + st3.ToString().Trim()).Substring(("00" + st3.ToString().Trim()).Length - 2, 2)
+                            newLine = ("00" + hours.ToString().Trim()).Substring(("00" + hours.ToString().Trim()).Length - 2, 2)
                                       + ":"
-                                      + ("00" + st4.ToString().Trim()).Substring(("00" + st4.ToString().Trim()).Length - 2, 2)
+                                      + ("00" + minutes.ToString().Trim()).Substring(("00" + minutes.ToString().Trim()).Length - 2, 2)
                                       + ":"
-                                      + ("00" + st5.ToString().Trim()).Substring(("00" + st5.ToString().Trim()).Length - 2, 2)
-                                      + "," + str;
+                                      + ("00" + seconds.ToString().Trim()).Substring(("00" + seconds.ToString().Trim()).Length - 2, 2)
+                                      + "," + milliseconds;
 
-                            str = ss[7];
-                            st3 = (st2 / 3600) % 24;
-                            st4 = (st2 / 60) % 60;
-                            st5 = st2 % 60;
+                            milliseconds = parts[7];
+                            hours = (endSeconds / 3600) % 24;
+                            minutes = (endSeconds / 60) % 60;
+                            seconds = endSeconds % 60;
 
-                            endLine = ("00" + st3.ToString().Trim()).Substring(("00" + st3.ToString().Trim()).Length - 2, 2)
+                            endLine = ("00" + hours.ToString().Trim()).Substring(("00" + hours.ToString().Trim()).Length - 2, 2)
                                       + ":"
-                                      + ("00" + st4.ToString().Trim()).Substring(("00" + st4.ToString().Trim()).Length - 2, 2)
+                                      + ("00" + minutes.ToString().Trim()).Substring(("00" + minutes.ToString().Trim()).Length - 2, 2)
                                       + ":"
-                                      + ("00" + st5.ToString().Trim()).Substring(("00" + st5.ToString().Trim()).Length - 2, 2)
-                                      + "," + str;
+                                      + ("00" + seconds.ToString().Trim()).Substring(("00" + seconds.ToString().Trim()).Length - 2, 2)
+                                      + "," + milliseconds;
                             line = newLine.Trim() + " --> " + endLine.Trim();
                         }
                     }
