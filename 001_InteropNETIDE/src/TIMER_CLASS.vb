@@ -10,7 +10,7 @@ Public Class TIMER_CLASS
         Dim vsTime As String
         Try
             Dim time As Long
-            time = CLng(secondNya)
+            time = secondNya
             days = time \ (24 * 60 * 60)
             time = time Mod (24 * 60 * 60)
             hours = time \ (60 * 60)
@@ -35,15 +35,13 @@ Public Class TIMER_CLASS
         Dim minute As Integer
         Dim seconds As Integer
         Dim day As Integer
-        Dim timeNya As Integer
         Dim displayNya As String = ""
         Try
-            timeNya = secondNya
-            day = timeNya \ 86400
-            ' \ binds tighter than Mod, so this is (timeNya \ 3600) Mod 24.
-            hour = timeNya \ 3600 Mod 24
-            minute = timeNya \ 60 Mod 60
-            seconds = timeNya Mod 60
+            day = secondNya \ 86400
+            ' \ binds tighter than Mod, so this is (secondNya \ 3600) Mod 24.
+            hour = secondNya \ 3600 Mod 24
+            minute = secondNya \ 60 Mod 60
+            seconds = secondNya Mod 60
 
             If day > 0 Then
                 displayNya = day & " Day(s) " & IIf(hour > 0, ", ", "")
